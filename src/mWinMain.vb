@@ -57,7 +57,7 @@ Module mWinMain
                 ' draws it from (84, 34) to (115, 65).
                 MYFULLSCREEN.MYGDI.DrawMemorySprite(Nothing, MYFULLSCREEN.MYGDI.GetBackBufferPointer, 1, 2, X - 16, Y - 16, MYFULLSCREEN.MYANIM.GetObjektBildX(0), MYFULLSCREEN.MYANIM.GetObjektBildY(0), 32, 32, True)
             Else
-                MYFULLSCREEN.MYGDI.DrawMemorySprite(Nothing, MYFULLSCREEN.MYGDI.GetBackBufferPointer, 1, 2, X - 16, Y - 16, MYFULLSCREEN.MYANIM.GetObjektBildX(0), MYFULLSCREEN.MYANIM.GetObjektBildY(0), 32, 32, True)
+                MYFULLSCREEN.MYGDI.DrawMemorySprite(Nothing, MYFULLSCREEN.MYGDI.GetBackBufferPointer, 1, 2, X - 16, Y - 16, MYFULLSCREEN.MYANIM.GetObjektBildX(1), MYFULLSCREEN.MYANIM.GetObjektBildY(1), 32, 32, True)
             End If
 
             MYFULLSCREEN.MYFONT.TextAusgabe(0, 5, "right button to exit", True, MYFULLSCREEN.MYGDI.GetMemoryBitMapPointer(3), MYFULLSCREEN.MYGDI.GetMemoryBitMapPointer(4), MYFULLSCREEN.MYGDI.GetBackBufferPointer, True, MYFULLSCREEN.MYGDI.BackBufferB)
