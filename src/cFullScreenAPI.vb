@@ -31,7 +31,7 @@ Namespace cFullScreenAPI
             Return MousePosition.Y * 200 \ Height
         End Function
         Function GetMausB%()
-            Return MouseButtons >> 20 ' Left is 1 << 20, Right 2 << 20
+            Return MouseButtons \ MouseButtons.Left
         End Function
         Sub WaitVBL(Zeit%)
             Application.DoEvents()

@@ -7,10 +7,10 @@ Public Class GDI
     Sub UnLoadMemoryBitMap(Nr%)
         GetMemoryBitMapPointer(Nr).Dispose()
     End Sub
-    Sub DrawMemoryPicture(Fenster As Object, Ziel As Bitmap, Nr%, X%, Y%, QuelleX%, QuelleY%, B%, H%, ImPuffer As Boolean)
+    Sub DrawMemoryPicture(Fenster As Form, Ziel As Bitmap, Nr%, X%, Y%, QuelleX%, QuelleY%, B%, H%, ImPuffer As Boolean)
         Maskiert(GetMemoryBitMapPointer(Nr), Nothing, Ziel, X, Y, QuelleX, QuelleY, B, H)
     End Sub
-    Sub DrawMemorySprite(Fenster As Object, Ziel As Bitmap, Nr%, MaskeNr%, X%, Y%, QuelleX%, QuelleY%, B%, H%, ImPuffer As Boolean)
+    Sub DrawMemorySprite(Fenster As Form, Ziel As Bitmap, Nr%, MaskeNr%, X%, Y%, QuelleX%, QuelleY%, B%, H%, ImPuffer As Boolean)
         Maskiert(GetMemoryBitMapPointer(Nr), GetMemoryBitMapPointer(MaskeNr), Ziel, X, Y, QuelleX, QuelleY, B, H)
     End Sub
     Shared Sub Maskiert(Quelle As Bitmap, Maske As Bitmap, Ziel As Bitmap, X%, Y%, QuelleX%, QuelleY%, B%, H%)

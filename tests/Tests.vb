@@ -1,5 +1,5 @@
 Public Class Tests
-    Private F As New cFullScreenAPI.FullScreenAPI, G As GDI = F.MYGDI, Bild As New Bitmap(640, 400), Datei = IO.Path.GetTempFileName()
+    Private F As New cFullScreenAPI.FullScreenAPI, G As GDI = F.MYGDI, Bild As New Bitmap(640, 400), Datei = IO.Path.GetTempFileName(), Ausgabe As New IO.StringWriter
 
     ' (550, 5) is in glyph "B".
     Sub New()
@@ -28,11 +28,12 @@ Public Class Tests
     <Fact> Sub Sprite()
         Dim Folge = ""
         F.MYANIM.SetzeAnimation(0, 1, 2, True, 0)
+        F.MYANIM.SetzeAnimation(3, 4, 1, False, 1)
         For I = 1 To 5
-            Folge &= F.MYANIM.Animation(0)
+            Folge &= F.MYANIM.Animation(0) & F.MYANIM.Animation(1)
         Next
         G.DrawMemorySprite(Nothing, G.GetBackBufferPointer, 0, 0, -299, 0, 0, 0, 640, 400, True)
-        Assert.Equal({"00110", 0, 0}, {Folge, Punkt(250), Punkt(251)})
+        Assert.Equal({"0304141404", 0, 0}, {Folge, Punkt(250), Punkt(251)})
     End Sub
 
     <Fact> Sub Text()
@@ -41,7 +42,6 @@ Public Class Tests
     End Sub
 
     <Fact> Sub Sound()
-        Dim Ausgabe As New IO.StringWriter
         Console.SetOut(Ausgabe)
         F.MYMEDIA.LoadMidasWave(1, Datei, False)
         F.MYMEDIA.PlayMidasWave(1, 7, 44000, 0, 44)
