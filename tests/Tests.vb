@@ -37,7 +37,7 @@ Public Class Tests
     End Sub
 
     <Fact> Sub Text()
-        F.MYFONT.TextAusgabe(16, 0, "AB", False, Bild, Nothing, G.GetBackBufferPointer, True, 320)
+        F.MYFONT.TextAusgabe(16, 0, "AB", True, Bild, Nothing, G.GetBackBufferPointer, True, 320)
         Assert.Equal(-1, Punkt(38))
     End Sub
 
