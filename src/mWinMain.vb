@@ -83,6 +83,8 @@ Module mWinMain
         MYFULLSCREEN.MYGDI.UnLoadMemoryBitMap(0)
         MYFULLSCREEN.MYGDI.UnLoadMemoryBitMap(1)
         MYFULLSCREEN.MYGDI.UnLoadMemoryBitMap(2)
+        MYFULLSCREEN.MYGDI.UnLoadMemoryBitMap(3)
+        MYFULLSCREEN.MYGDI.UnLoadMemoryBitMap(4)
         MYFULLSCREEN.DeAktiviere()
 
     End Sub

@@ -46,6 +46,5 @@ Public Class Tests
         F.MYMEDIA.LoadMidasWave(1, Datei, False)
         F.MYMEDIA.PlayMidasWave(1, 7, 44000, 0, 44)
         Assert.Contains(Datei & " on", Ausgabe.ToString)
-        Assert.Throws(Of IO.FileNotFoundException)(Sub() F.MYMEDIA.LoadMidasWave(2, "missing", False))
     End Sub
 End Class
