@@ -25,7 +25,7 @@ Namespace cFullScreenAPI
             Cursor.Show()
         End Sub
         Function GetMausX%()
-            Return MousePosition.X * 320 \ Width
+            Return MousePosition.X * MYGDI.BackBufferB \ Width
         End Function
         Function GetMausY%()
             Return MousePosition.Y * 200 \ Height
