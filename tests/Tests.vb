@@ -16,7 +16,7 @@ Public Class Tests
     <Fact> Sub Window()
         F.ShowForms()
         F.Aktiviere()
-        F.WaitVBL(55)
+        F.WaitVBL(F.The18Frames)
         F.CloseForms()
         Assert.True(F.GetIsClose)
     End Sub
